@@ -79,6 +79,7 @@ Public Class RadioNode
     ''' numbers could go to a new node while the reader still reads them.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        If stopped Then Return
         unlink(LinkPath)
         stopped = True
         WriteFile(slave, {13}, New IntPtr(1))

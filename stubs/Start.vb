@@ -3,9 +3,9 @@
 Module Start
     Sub Main(args As String())
         MonoSerial.Install()
-        Using node As New RadioNode(If(args.Length > 0, args(0), "/dev/ttyUSB0"))
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() node.Dispose()
-            GetType(DravoNia.Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
-        End Using
+        Dim node As New RadioNode(If(args.Length > 0, args(0), "/dev/ttyUSB0"))
+        ' Also run when Exit ends the program with End, which never comes back here.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() node.Dispose()
+        GetType(DravoNia.Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
     End Sub
 End Module
