@@ -64,6 +64,10 @@ Public Class Form1
     Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click
         Dim Risposta As String
         Dim j As String
+        If Not (Serial.IsOpen()) Then
+            MsgBox("COM not avalable!")
+            Exit Sub
+        End If
         Me.Text = "Programming..."
         Timer1.Start()
         ' A setting is sent only when its first box is filled. Address and key always send both
@@ -121,6 +125,10 @@ Public Class Form1
     End Sub
 
     Private Sub btnInfo_Click(sender As System.Object, e As System.EventArgs) Handles btnInfo.Click
+        If Not (Serial.IsOpen()) Then
+            MsgBox("COM not avalable!")
+            Exit Sub
+        End If
         Serial.Write("}DEVINFO " & vbCr)
         Timer2.Start()
     End Sub

@@ -71,7 +71,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub ProgramSendsEachFilledSettingAndTheDataRateCode()
-        Using node As New RadioNode(Port), form = Shown()
+        Using node As New RadioNode(Port), gone As New RadioNode("/dev/ttyUSB6"), form = Shown()
             Pick(form, Port)
             form.txtAddH.Text = "12"
             form.txtAddL.Text = "34"
@@ -86,18 +86,24 @@ Public Class JobTests
             form.txtBaud.Text = "1200"
             form.btnSend.PerformClick()
             Assert.Equal("", node.Settings("AIRDATARATE"))
+            gone.Dispose()
+            MessageOf(Sub() Pick(form, "/dev/ttyUSB6"))
+            Assert.Equal("COM not avalable!", MessageOf(Sub() form.btnSend.PerformClick()))
         End Using
     End Sub
 
     <Fact>
     Public Sub DevInfoShowsTheNodesReplyOnceTheBannerHasCome()
-        Using node As New RadioNode(Port), form = Shown()
+        Using node As New RadioNode(Port), gone As New RadioNode("/dev/ttyUSB6"), form = Shown()
             Pick(form, Port)
             node.Settings("CHANNEL") = "5"
             Dim reply = MessageOf(Sub() form.btnInfo.PerformClick())
             Assert.StartsWith("CHANNEL 5" & vbCr & "NODE STAND-IN (C) DIGITAL LONG REACH", reply)
             Assert.DoesNotContain(vbLf, reply)
             Assert.Equal("", form.strBuffer)
+            gone.Dispose()
+            MessageOf(Sub() Pick(form, "/dev/ttyUSB6"))
+            Assert.Equal("COM not avalable!", MessageOf(Sub() form.btnInfo.PerformClick()))
         End Using
     End Sub
 
