@@ -3,6 +3,7 @@ Imports System.IO.Ports
 Public Class Form1
     Public tick As Boolean
     Public strBuffer As String
+    Private ReadOnly BufferLock As New Object
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         End
     End Sub
@@ -31,8 +32,10 @@ Public Class Form1
     ''' </summary>
     Private Sub serial_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs)
         Try
-            strBuffer = strBuffer & Serial.ReadExisting()
-            strBuffer = Replace(strBuffer, vbCrLf, vbCr)
+            SyncLock BufferLock
+                strBuffer = strBuffer & Serial.ReadExisting()
+                strBuffer = Replace(strBuffer, vbCrLf, vbCr)
+            End SyncLock
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -142,8 +145,13 @@ Public Class Form1
             Timer2.Stop()
             If strBuffer <> "" Then
                 Beep()
-                MsgBox(strBuffer)
-                strBuffer = ""
+                Dim strShown As String
+                ' Taken and cleared under the lock, so text that comes while the box is open stays.
+                SyncLock BufferLock
+                    strShown = strBuffer
+                    strBuffer = ""
+                End SyncLock
+                MsgBox(strShown)
             End If
         End If
     End Sub
