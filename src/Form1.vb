@@ -43,9 +43,9 @@ Public Class Form1
  
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AddHandler Serial.DataReceived, AddressOf serial_DataReceived
-        Dim Temp As String
-        For Each Temp In My.Computer.Ports.SerialPortNames
-            cmbCom.Items.Add(Temp)
+        Dim PortName As String
+        For Each PortName In My.Computer.Ports.SerialPortNames
+            cmbCom.Items.Add(PortName)
         Next
         If cmbCom.Items.Count > 0 Then cmbCom.SelectedIndex = 0
         strBuffer = ""
@@ -66,7 +66,7 @@ Public Class Form1
 
     Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click
         Dim Risposta As String
-        Dim j As String
+        Dim RateCode As String
         If Not (Serial.IsOpen()) Then
             MsgBox("COM not avalable!")
             Exit Sub
@@ -87,13 +87,13 @@ Public Class Form1
         If txtBaud.Text <> "" Then
             ' Maps the air data rate to the device code, e.g. 9600 sends "4". Any other text sends
             ' no code.
-            If txtBaud.Text = "2400" Then j = "2"
-            If txtBaud.Text = "4800" Then j = "3"
-            If txtBaud.Text = "9600" Then j = "4"
-            If txtBaud.Text = "19200" Then j = "5"
-            If txtBaud.Text = "38400" Then j = "6"
-            If txtBaud.Text = "62500" Then j = "7"
-            Serial.Write("}SETAIRDATARATE " & j & vbCr)
+            If txtBaud.Text = "2400" Then RateCode = "2"
+            If txtBaud.Text = "4800" Then RateCode = "3"
+            If txtBaud.Text = "9600" Then RateCode = "4"
+            If txtBaud.Text = "19200" Then RateCode = "5"
+            If txtBaud.Text = "38400" Then RateCode = "6"
+            If txtBaud.Text = "62500" Then RateCode = "7"
+            Serial.Write("}SETAIRDATARATE " & RateCode & vbCr)
             Wait()
         End If
         If txtPwr.Text <> "" Then
